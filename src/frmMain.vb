@@ -31,8 +31,9 @@ Public Class frmMain
         End If
 
         ' Handlers are attached only after ConnectLoop returns, so this form gets no timing events
-        ' raised before that point. Mono runs Load again when setting ShowInTaskbar above recreates
-        ' the window, so any handler attached by the first run is removed before it is attached.
+        ' raised before that point.
+        ' Mono runs Load again when setting ShowInTaskbar above recreates the window, so a handler
+        ' that the first run attached is removed before it is attached.
         mdCon.ConnectLoop()
         RemoveHandler mdCon.RoundtimeChanged, AddressOf RoundtimeChange
         RemoveHandler mdCon.RoundtimeReset, AddressOf RoundtimeReset

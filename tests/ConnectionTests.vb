@@ -127,13 +127,14 @@ Public Class ConnectionTests
     Public Sub LinesThatDoNotFitAreSkippedAndTheConnectionStays()
         Using app As New RunningApp
             app.Ui(Sub() app.Main.tmrTimes.Stop())
+            Dim logStart As Integer = ElvoVo.mdCon.DebugConsole.Length
             For Each line In {"ZZZ 1", "RT abc", "ST+", "INJ 1|2|x|4|5", "TAC 1|2", "MAP no legend"}
                 app.Send(line)
             Next
             app.Send("RT 7")
             RunningApp.WaitFor(Function() app.Ui(Function() app.Main.lblRoundtime.Text = "7"))
             Assert.True(ElvoVo.mdCon.Connected)
-            Dim log As String = ElvoVo.mdCon.DebugConsole.ToString
+            Dim log As String = ElvoVo.mdCon.DebugConsole.ToString.Substring(logStart)
             Assert.Equal(6, log.Split({vbCrLf, vbLf}, StringSplitOptions.None).Count(Function(l) l.StartsWith("Skipped")))
         End Using
     End Sub

@@ -58,18 +58,14 @@ Public Class WindowTests
     Public Sub OnTopSwitchesEveryOpenWindowAndTheImage()
         Using app As New RunningApp
             app.Ui(Sub() app.Main.btnWho.PerformClick())
-            app.Ui(Sub() app.Main.chkOnTop.Checked = False)
-            app.Ui(Sub()
-                       Assert.False(app.Main.TopMost)
-                       Assert.False(Forms.frmWho.TopMost)
-                       Assert.Equal(1, app.Main.chkOnTop.ImageIndex)
-                   End Sub)
-            app.Ui(Sub() app.Main.chkOnTop.Checked = True)
-            app.Ui(Sub()
-                       Assert.True(app.Main.TopMost)
-                       Assert.True(Forms.frmWho.TopMost)
-                       Assert.Equal(0, app.Main.chkOnTop.ImageIndex)
-                   End Sub)
+            For Each onTop In {False, True}
+                app.Ui(Sub() app.Main.chkOnTop.Checked = onTop)
+                app.Ui(Sub()
+                           Assert.Equal(onTop, app.Main.TopMost)
+                           Assert.Equal(onTop, Forms.frmWho.TopMost)
+                           Assert.Equal(If(onTop, 0, 1), app.Main.chkOnTop.ImageIndex)
+                       End Sub)
+            Next
         End Using
     End Sub
 
