@@ -54,8 +54,9 @@ Friend Class RunningApp
         UiThread.IsBackground = True
         UiThread.Start()
         Assert.True(ready.WaitOne(10000), "the program did not start")
+        ' Mono runs Load while it creates the window's handle, so a handle means Load has ended.
         WaitFor(Function() Ui(Function() App.ApplicationContext IsNot Nothing AndAlso App.ApplicationContext.MainForm IsNot Nothing AndAlso
-                                         App.ApplicationContext.MainForm.Visible))
+                                         App.ApplicationContext.MainForm.IsHandleCreated AndAlso App.ApplicationContext.MainForm.Visible))
         Main = Ui(Function() CType(App.ApplicationContext.MainForm, ElvoVo.frmMain))
     End Sub
 
@@ -125,7 +126,7 @@ Friend Class RunningApp
         ' Mono still delivers queued paint messages to a window closed at once after it was
         ' shown or recreated, and then fails on the disposed form; a moment lets them arrive.
         System.Threading.Thread.Sleep(1000)
-        UiLater(Sub() Main.Close())
+        UiLater(Sub() Main.ExitToolStripMenuItem.PerformClick())
         Assert.True(UiThread.Join(10000), "the program did not end")
     End Sub
 
