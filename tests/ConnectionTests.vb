@@ -6,26 +6,32 @@ Public Class ConnectionTests
 
     <Fact>
     Public Sub TimesFollowTheServerAndCountDownPerTick()
-        Using app As New RunningApp
-            app.Ui(Sub() app.Main.tmrTimes.Stop())
-            Dim shows = Function(label As Label, text As String) app.Ui(Function() label.Text = text)
-            app.Send("RT 30")
-            RunningApp.WaitFor(Function() shows(app.Main.lblRoundtime, "30"))
-            app.Send("RT+ 1500")
-            RunningApp.WaitFor(Function() shows(app.Main.lblRoundtime, "1200"))
-            app.Send("RT- 2000")
-            RunningApp.WaitFor(Function() shows(app.Main.lblRoundtime, "None"))
-            app.Send("ST 5")
-            app.Send("ST+ 3")
-            app.Send("ST- 2")
-            RunningApp.WaitFor(Function() shows(app.Main.lblStunTime, "6"))
+        ' With Show-in Taskbar Mono recreates the main window during Load and runs Load again.
+        Settings.ShowIn = 2
+        Try
+            Using app As New RunningApp
+                app.Ui(Sub() app.Main.tmrTimes.Stop())
+                Dim shows = Function(label As Label, text As String) app.Ui(Function() label.Text = text)
+                app.Send("RT 30")
+                RunningApp.WaitFor(Function() shows(app.Main.lblRoundtime, "30"))
+                app.Send("RT+ 1500")
+                RunningApp.WaitFor(Function() shows(app.Main.lblRoundtime, "1200"))
+                app.Send("RT- 2000")
+                RunningApp.WaitFor(Function() shows(app.Main.lblRoundtime, "None"))
+                app.Send("ST 5")
+                app.Send("ST+ 3")
+                app.Send("ST- 2")
+                RunningApp.WaitFor(Function() shows(app.Main.lblStunTime, "6"))
 
-            app.Send("RT 2")
-            RunningApp.WaitFor(Function() shows(app.Main.lblRoundtime, "2"))
-            app.Ui(Sub() app.Main.tmrTimes.Start())
-            RunningApp.WaitFor(Function() shows(app.Main.lblRoundtime, "1"), 3)
-            RunningApp.WaitFor(Function() shows(app.Main.lblRoundtime, "None"), 3)
-        End Using
+                app.Send("RT 2")
+                RunningApp.WaitFor(Function() shows(app.Main.lblRoundtime, "2"))
+                app.Ui(Sub() app.Main.tmrTimes.Start())
+                RunningApp.WaitFor(Function() shows(app.Main.lblRoundtime, "1"), 3)
+                RunningApp.WaitFor(Function() shows(app.Main.lblRoundtime, "None"), 3)
+            End Using
+        Finally
+            Settings.ShowIn = 1
+        End Try
     End Sub
 
     <Fact>
