@@ -64,6 +64,9 @@ Public Class frmMain
         If frmInjuries.Visible Then
             frmInjuries.Close()
         End If
+        ' A tray icon still shown when the program ends is hidden by Mono's finalizer after its X11
+        ' driver has shut down, which ends the process with a fatal exception; hide it here.
+        TrayIcon.Visible = False
         mdCon.Disconnect()
     End Sub
 

@@ -92,8 +92,10 @@ Public Class WindowTests
                        Forms.frmWho.Location = New Point(300, 200)
                    End Sub)
             Dim who As Form = app.Ui(Function() Forms.frmWho)
+            Dim tray As NotifyIcon = app.Main.TrayIcon
             app.ExitProgram()
             Assert.True(who.IsDisposed)
+            Assert.False(tray.Visible)
             Assert.False(ElvoVo.mdCon.Connected)
             Assert.Equal(New Point(60, 70), Settings.MainWindowPos)
 
