@@ -9,6 +9,10 @@ Public Class frmDebug
         NewDebugData()
     End Sub
 
+    Private Sub frmDebug_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        RemoveHandler DebugConsoleTextAdded, AddressOf NewDebugData
+    End Sub
+
     Private Sub btnConnect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConnect.Click
         ConnectLoop()
     End Sub

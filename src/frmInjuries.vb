@@ -157,6 +157,7 @@ Public Class frmInjuries
     Private Sub frmInjuries_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' Saved here and read back in Load, so the window reopens where it was closed.
         My.Settings.InjuriesWindowPos = Me.Location
+        RemoveHandler mdCon.InjuryDataUpdated, AddressOf ProcessInjData
     End Sub
 
     Private Sub ProcessInjData()

@@ -11,11 +11,18 @@ Public Class frmMain
     ''' </summary>
     Dim Roundtime As Integer = 0
     Dim Stuntime As Integer = 0
+    ''' <summary>
+    ''' Held while a delay is read and written, as the connection's thread and the timer both
+    ''' change them.
+    ''' </summary>
+    Private ReadOnly TimesLock As New Object
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Location = My.Settings.MainWindowPos
         chkOnTop.Checked = My.Settings.TopMost
+        ' The checkbox's handler leaves the window itself alone while it is not visible yet.
+        Me.TopMost = My.Settings.TopMost
         Me.Opacity = My.Settings.Opacity
         ' Settings values 2 and 3 show the taskbar entry; any other value, including 1, means tray
         ' only.
@@ -171,13 +178,15 @@ Public Class frmMain
     ''' clamped to 0..1200 first, so a full 1200 reaches zero after 20 minutes.
     ''' </summary>
     Private Sub tmrTimes_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrTimes.Tick
-        If Roundtime < 0 Then Roundtime = 0
-        If Stuntime < 0 Then Stuntime = 0
-        If Roundtime > 1200 Then Roundtime = 1200
-        If Stuntime > 1200 Then Stuntime = 1200
+        SyncLock TimesLock
+            If Roundtime < 0 Then Roundtime = 0
+            If Stuntime < 0 Then Stuntime = 0
+            If Roundtime > 1200 Then Roundtime = 1200
+            If Stuntime > 1200 Then Stuntime = 1200
 
-        If Roundtime > 0 Then Roundtime = Roundtime - 1
-        If Stuntime > 0 Then Stuntime = Stuntime - 1
+            If Roundtime > 0 Then Roundtime = Roundtime - 1
+            If Stuntime > 0 Then Stuntime = Stuntime - 1
+        End SyncLock
         If Me.InvokeRequired Then
             Me.Invoke(New D_RTLabelChange(AddressOf RTLabelChange))
         Else
@@ -195,13 +204,15 @@ Public Class frmMain
     ''' with subtract=True and time=8 gives -3, which is stored as 0.
     ''' </summary>
     Public Sub RoundtimeChange(ByVal time As Integer, ByVal subtract As Boolean)
-        If Not subtract Then
-            Roundtime = Roundtime + time
-        Else
-            Roundtime = Roundtime - time
-        End If
-        If Roundtime < 0 Then Roundtime = 0
-        If Roundtime > 1200 Then Roundtime = 1200
+        SyncLock TimesLock
+            If Not subtract Then
+                Roundtime = Roundtime + time
+            Else
+                Roundtime = Roundtime - time
+            End If
+            If Roundtime < 0 Then Roundtime = 0
+            If Roundtime > 1200 Then Roundtime = 1200
+        End SyncLock
         ' These events can arrive off the UI thread, so the label update is marshalled with
         ' Invoke.
         If Me.InvokeRequired Then
@@ -216,9 +227,11 @@ Public Class frmMain
     ''' clamped to 0..1200.
     ''' </summary>
     Public Sub RoundtimeReset(ByVal time As Integer)
-        Roundtime = time
-        If Roundtime < 0 Then Roundtime = 0
-        If Roundtime > 1200 Then Roundtime = 1200
+        SyncLock TimesLock
+            Roundtime = time
+            If Roundtime < 0 Then Roundtime = 0
+            If Roundtime > 1200 Then Roundtime = 1200
+        End SyncLock
         If Me.InvokeRequired Then
             Me.Invoke(New D_RTLabelChange(AddressOf RTLabelChange))
         Else
@@ -230,13 +243,15 @@ Public Class frmMain
     ''' Same rules as RoundtimeChange, applied to the stun timer.
     ''' </summary>
     Public Sub StuntimeChange(ByVal time As Integer, ByVal subtract As Boolean)
-        If Not subtract Then
-            Stuntime = Stuntime + time
-        Else
-            Stuntime = Stuntime - time
-        End If
-        If Stuntime < 0 Then Stuntime = 0
-        If Stuntime > 1200 Then Stuntime = 1200
+        SyncLock TimesLock
+            If Not subtract Then
+                Stuntime = Stuntime + time
+            Else
+                Stuntime = Stuntime - time
+            End If
+            If Stuntime < 0 Then Stuntime = 0
+            If Stuntime > 1200 Then Stuntime = 1200
+        End SyncLock
         If Me.InvokeRequired Then
             Me.Invoke(New D_STLabelChange(AddressOf STLabelChange))
         Else
@@ -248,9 +263,11 @@ Public Class frmMain
     ''' Same rules as RoundtimeReset, applied to the stun timer.
     ''' </summary>
     Public Sub StuntimeReset(ByVal time As Integer)
-        Stuntime = time
-        If Stuntime < 0 Then Stuntime = 0
-        If Stuntime > 1200 Then Stuntime = 1200
+        SyncLock TimesLock
+            Stuntime = time
+            If Stuntime < 0 Then Stuntime = 0
+            If Stuntime > 1200 Then Stuntime = 1200
+        End SyncLock
         If Me.InvokeRequired Then
             Me.Invoke(New D_STLabelChange(AddressOf STLabelChange))
         Else

@@ -37,6 +37,7 @@ Public Class frmMap
 
     Private Sub frmMap_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         My.Settings.MapWindowPos = Me.Location
+        RemoveHandler mdCon.MapUpdated, AddressOf ProcessMap
 
     End Sub
 

@@ -15,6 +15,7 @@ Public Class frmTactical
 
     Private Sub frmTactical_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         My.Settings.TacWindowPos = Me.Location
+        RemoveHandler mdCon.TacDataUpdated, AddressOf ProcessTacData
     End Sub
 
     Private Sub ProcessTacData()

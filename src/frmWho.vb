@@ -23,6 +23,7 @@ Public Class frmWho
     Private Sub frmWho_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         My.Settings.WhoWindowPos = Me.Location
         My.Settings.WhoWndowSize = Me.Size
+        RemoveHandler mdCon.WhoListUpdated, AddressOf WhoUpdatedEvent
     End Sub
 
     Public Sub WhoUpdatedEvent()

@@ -148,6 +148,8 @@ Public Class ConnectionTests
     <Fact>
     Public Sub ClosedWindowMissesNothingWhenReopened()
         Using app As New RunningApp
+            app.Ui(Sub() app.Main.btnWho.PerformClick())
+            app.Ui(Sub() app.Main.btnWho.PerformClick())
             app.Ui(Sub() app.Main.btnTactical.PerformClick())
             app.Ui(Sub() app.Main.btnTactical.PerformClick())
             app.Send("TAC 1|61%|0%|0%|0%|0%|0/0|0/0|0")
@@ -158,6 +160,11 @@ Public Class ConnectionTests
             app.Send("TAC 1|62%|0%|0%|0%|0%|0/0|0/0|0")
             RunningApp.WaitFor(Function() app.Ui(Function() Forms.frmTactical.lblHull.Text = "62%"))
             Assert.True(ElvoVo.mdCon.Connected)
+            ' A closed window no longer holds a handler of the connection's events.
+            For Each name In {"TacDataUpdatedEvent", "WhoListUpdatedEvent"}
+                Dim handlers = CType(GetType(ElvoVo.mdCon).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), [Delegate])
+                Assert.True(handlers Is Nothing OrElse Not handlers.GetInvocationList.Any(Function(h) CType(h.Target, Form).IsDisposed), name)
+            Next
         End Using
     End Sub
 
