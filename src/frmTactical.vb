@@ -2,7 +2,7 @@ Public Class frmTactical
     ''' <summary>
     ''' Lets the tactical list be passed to UpdateUI on the form's own thread.
     ''' </summary>
-    Private Shadows Delegate Sub D_UpdateUI(ByVal data As List(Of String))
+    Private Delegate Sub D_UpdateUI(ByVal data As List(Of String))
 
     Private Sub frmTactical_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Location = My.Settings.TacWindowPos
@@ -27,7 +27,7 @@ Public Class frmTactical
     ''' <summary>
     ''' data needs at least nine items in this order; fewer throws ArgumentOutOfRangeException.
     ''' </summary>
-    Private Overloads Sub UpdateUI(ByVal data As List(Of String))
+    Private Sub UpdateUI(ByVal data As List(Of String))
         ' 0 Alert
         ' 1 Hull
         ' 2 Sensors
