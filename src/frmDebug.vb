@@ -25,8 +25,7 @@ Public Class frmDebug
         ' The event can fire from a non-UI thread, and Invoke makes the caller wait until the text
         ' box is updated.
         If Me.InvokeRequired Then
-            Dim x As New D_UpdateUI(AddressOf UpdateUI)
-            Me.Invoke(x, New Object() {DebugConsole.ToString})
+            Me.Invoke(New D_UpdateUI(AddressOf UpdateUI), DebugConsole.ToString)
         Else
             UpdateUI(DebugConsole.ToString)
         End If
