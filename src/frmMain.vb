@@ -1,6 +1,6 @@
 Public Class frmMain
 
-    Private Enum ShowIn As Integer
+    Friend Enum ShowIn As Integer
         Systray = 1
         Taskbar = 2
         Both = 3
