@@ -161,8 +161,8 @@ Public Class frmInjuries
     End Sub
 
     Private Sub ProcessInjData()
-        'ProcessInjData can be called by both the SendUI and the RecvUI; if it's called by the RecvUI,
-        '  we need to marshal across to the main thread to prevent threading violations.
+        'ProcessInjData is called both from Load and by the connection's thread; if it's called by the
+        '  connection's thread, we need to marshal across to the main thread to prevent threading violations.
         If Me.InvokeRequired Then
             ' Invoke blocks the calling thread until UpdateUI has run on the UI thread.
             Me.Invoke(New D_UpdateUI(AddressOf UpdateUI), mdCon.InjuryData)
